@@ -3,6 +3,8 @@
 ''' modules reach the window as Form1, and VB's default instances belong to the thread that makes
 ''' them. The unit stand-in starts as a new unit with live data; its EEPROM is a fresh temporary file.
 ''' </summary>
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 Module FormHost
 
     ''' <summary>
