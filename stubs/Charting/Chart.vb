@@ -224,10 +224,6 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             Invalidate()
         End Sub
 
-        Private Function Shows(ByVal shownBy As String, ByVal element As ChartNamedElement, ByVal first As ChartNamedElement) As Boolean
-            Return shownBy = element.Name OrElse (shownBy = "" AndAlso element Is first)
-        End Function
-
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             MyBase.OnPaint(e)
             e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
@@ -236,7 +232,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                 Dim box As New RectangleF(Width * area.Position.X / 100, Height * area.Position.Y / 100, Width * area.Position.Width / 100, Height * area.Position.Height / 100)
                 Dim shown As New List(Of Charting.Series)
                 For Each line As Charting.Series In Series
-                    If Shows(line.ChartArea, area, ChartAreas(0)) Then shown.Add(line)
+                    If line.ChartArea = area.Name OrElse (line.ChartArea = "" AndAlso area Is ChartAreas(0)) Then shown.Add(line)
                 Next
 
                 DrawArea(e.Graphics, area, box, shown)
