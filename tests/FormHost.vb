@@ -1,10 +1,10 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Runs test code on one UI thread that shows the program's default Form1, as the program does: the
 ''' modules reach the window as Form1, and VB's default instances belong to the thread that makes
 ''' them. The unit stand-in starts as a new unit with live data; its EEPROM is a fresh temporary file.
 ''' </summary>
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 Module FormHost
 
     ''' <summary>
