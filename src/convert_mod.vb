@@ -29,14 +29,14 @@ Module convert_mod
     End Function
 
     Public Function Convert16StrToDec(ByVal dString As String) As Integer
-        Return Convert.ToInt32(dString, 16)
+        Return ConvertStrToDec(dString)
     End Function
 
     ''' <summary>
     ''' Two hex characters read as a signed byte: "CE" gives -50.
     ''' </summary>
     Public Function ConvertStrToSignedDec(ByVal dString As String) As Integer
-        Dim value As Integer = Convert.ToInt32(dString, 16)
+        Dim value As Integer = ConvertStrToDec(dString)
         If value > 127 Then value -= 256
         Return value
     End Function
