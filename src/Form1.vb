@@ -163,7 +163,7 @@ Public Class Form1
         End Try
 
         ' Only files with device code 435, as written by Save As, are loaded.
-        If Not (strSource.Substring(NumPos, NumLen) = 435) Then
+        If Not (strSource.Substring(NumPos, NumLen) = "435") Then
             MsgBox("Incompatible data!", MsgBoxStyle.OkOnly, "Error!")
             Exit Sub
         End If
@@ -179,7 +179,7 @@ Public Class Form1
             TextBoxDescription.Text = strSource.Substring(NumPos, 16)
             IgnMapSw.Focus()
 
-            NumPos = 0
+            NumPos += 16
             While Not (strSource.Substring(NumPos, 3) = "ED:")
                 NumPos += 1
             End While
@@ -266,7 +266,7 @@ Public Class Form1
         End Try
 
         'check if product code value is correct
-        If Not (strSource.Substring(NumPos, NumLen) = 433) Then
+        If Not (strSource.Substring(NumPos, NumLen) = "433") Then
             MsgBox("Incompatible data!", MsgBoxStyle.OkOnly, "Error!")
             Exit Sub
         End If
@@ -281,7 +281,7 @@ Public Class Form1
             TextBoxDescription.Text = strSource.Substring(NumPos, 16)
             IgnMapSw.Focus()
 
-            NumPos = 0
+            NumPos += 16
             While Not (strSource.Substring(NumPos, 3) = "ED:")
                 NumPos += 1
             End While
@@ -430,6 +430,7 @@ L0:
         If (comErr = 1) Then
             LabelRead.BackColor = Color.Salmon
             LabelRead.Text = "error"
+            EnableAllFunctions(True)
             GoTo L2
         End If
 
@@ -840,10 +841,13 @@ L0:
         Dim myGraphics As Graphics = Me.CreateGraphics()
         Dim s As Size = Me.Size
 
+        If memoryImage IsNot Nothing Then memoryImage.Dispose()
         memoryImage = New Bitmap(s.Width, s.Height, myGraphics)
         Dim memoryGraphics As Graphics = Graphics.FromImage(memoryImage)
 
         memoryGraphics.CopyFromScreen(Me.Location.X, Me.Location.Y, 0, 0, s)
+        memoryGraphics.Dispose()
+        myGraphics.Dispose()
 
     End Sub
 

@@ -91,6 +91,7 @@ Public Class FormMonitor
                     'Power supply
                     AVR_SetAddress(33)
                     Didx = Avr_ReadData()
+                    If comErr = 1 Then Exit Try
                     ' Raw tenths of a volt, e.g. 132 shows as 13.2; outside 9-25 a word replaces
                     ' the number.
                     Demp = ConvertStrToDec(Didx) / 10

@@ -26,6 +26,14 @@ Public Class UnitTests
                    Assert.Equal("ok", f.LabelRead.Text)
                    Assert.Equal("engine 7        ", f.TextBoxDescription.Text)
                    AssertFields(1)
+
+                   ' The programmer is lost during a read: the window unlocks again.
+                   ftHandle = 0
+                   f.ButtonRead.PerformClick()
+
+                   Assert.Equal("error", f.LabelRead.Text)
+                   Assert.Equal({True, True}, {f.AboutToolStripMenuItem.Enabled, f.TextBoxDescription.Enabled})
+                   Reconnect(Nothing, Nothing, DEVICE_NAME)
                End Sub)
     End Sub
 
