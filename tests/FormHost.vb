@@ -67,16 +67,23 @@ Module FormHost
         Environment.SetEnvironmentVariable("UNIT_EEPROM", eeprom)
         Environment.SetEnvironmentVariable("UNIT_DATA", LIVE_DATA)
 
+        Dim failure As Exception = Nothing
         Dim ui As New Threading.Thread(Sub()
-                                           host = MainForm
-                                           host.Show()
+                                           Try
+                                               MainForm.Show()
+                                               host = MainForm
+                                           Catch ex As Exception
+                                               failure = ex
+                                           End Try
                                            ready.Set()
-                                           Application.Run(host)
+                                           If host IsNot Nothing Then Application.Run(host)
                                        End Sub)
         ui.SetApartmentState(Threading.ApartmentState.STA)
         ui.IsBackground = True
         ui.Start()
         ready.WaitOne()
+        ' A window that could not be made (no X display, say) fails the test instead of leaving it waiting.
+        If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
 
 End Module
