@@ -7,7 +7,7 @@ Public Class FormMonitor
         ExitButton = 1
 
         If Timer1.Enabled = True Then
-            FT_Purge(ftHandle, 1)
+            FT_Purge(ftHandle, FT_PURGE_RX)
             Timer1.Enabled = False
             Form1.Enabled = True
             Form1.Timer1.Enabled = True
@@ -28,8 +28,8 @@ Public Class FormMonitor
     Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs) Handles Timer1.Tick
 
         Dim Cnt As Byte
-        Dim Didx, Didx2 As String
-        Dim Demp As Decimal
+        Dim hexText, decText As String
+        Dim reading As Decimal
 
         Cnt = 0
 
@@ -47,40 +47,40 @@ Public Class FormMonitor
 
 
                 'Ign. RPM
-                Didx = Avr_ReadData()
+                hexText = Avr_ReadData()
                 If comErr = 1 Then Exit Try
-                Didx += Avr_ReadData()
+                hexText += Avr_ReadData()
                 If comErr = 1 Then Exit Try
-                LabelRpm.Text = Convert16StrToDec(Didx)
+                LabelRpm.Text = Convert16StrToDec(hexText)
 
 
                 'Ign. Angle
-                Didx = Avr_ReadData()
+                hexText = Avr_ReadData()
                 If comErr = 1 Then Exit Try
-                Didx += Avr_ReadData()
+                hexText += Avr_ReadData()
                 If comErr = 1 Then Exit Try
                 ' Raw tenths of a degree, e.g. 123 shows as 12.3.
-                Demp = Convert16StrToDec(Didx) / (10 ^ 1)
-                LabelIgnAngle.Text = Format(Demp, "0.0")
+                reading = Convert16StrToDec(hexText) / 10
+                LabelIgnAngle.Text = Format(reading, "0.0")
 
 
                 'Ign. map no.
                 AVR_SetAddress(6)
 
-                Didx = Avr_ReadData()
+                hexText = Avr_ReadData()
                 If comErr = 1 Then Exit Try
-                Didx2 = ConvertStrToDec(Didx)
-                LabelIgnMap.Text = "#" & Didx2
+                decText = ConvertStrToDec(hexText)
+                LabelIgnMap.Text = "#" & decText
 
                 AVR_SetAddress(13)
 
-                Didx = Avr_ReadData()
+                hexText = Avr_ReadData()
                 If comErr = 1 Then Exit Try
-                Didx2 = ConvertStrToDec(Didx)
+                decText = ConvertStrToDec(hexText)
 
                 ' Values other than 0 or 1 leave the label unchanged.
-                If Didx2 = 0 Then LabelRevLimit.Text = ""
-                If Didx2 = 1 Then LabelRevLimit.Text = "REV LIMIT"
+                If decText = 0 Then LabelRevLimit.Text = ""
+                If decText = 1 Then LabelRevLimit.Text = "REV LIMIT"
 
                 ' Supply voltage is shown only when characters 5-6 of the firmware version string
                 ' are above zero; otherwise its three labels stay hidden.
@@ -90,18 +90,18 @@ Public Class FormMonitor
                     LabelPS.Visible = True
                     'Power supply
                     AVR_SetAddress(33)
-                    Didx = Avr_ReadData()
+                    hexText = Avr_ReadData()
                     If comErr = 1 Then Exit Try
                     ' Raw tenths of a volt, e.g. 132 shows as 13.2; outside 9-25 a word replaces
                     ' the number.
-                    Demp = ConvertStrToDec(Didx) / 10
+                    reading = ConvertStrToDec(hexText) / 10
 
-                    If Demp <= 17 Then Vcc.BackColor = Color.Khaki
-                    If Demp > 17 Then Vcc.BackColor = Color.Orange
-                    If Demp > 20 Then Vcc.BackColor = Color.Salmon
-                    If Demp < 9 Then Vcc.Text = "low"
-                    If Demp > 25 Then Vcc.Text = "ERR !"
-                    If (Demp >= 9) And (Demp <= 25) Then Vcc.Text = Format(Demp, "0.0")
+                    If reading <= 17 Then Vcc.BackColor = Color.Khaki
+                    If reading > 17 Then Vcc.BackColor = Color.Orange
+                    If reading > 20 Then Vcc.BackColor = Color.Salmon
+                    If reading < 9 Then Vcc.Text = "low"
+                    If reading > 25 Then Vcc.Text = "ERR !"
+                    If (reading >= 9) And (reading <= 25) Then Vcc.Text = Format(reading, "0.0")
 
                 Else
                     Vcc.Visible = False
