@@ -48,7 +48,7 @@ Module ChartMod
     ''' </summary>
     Public Sub DrawIgnChart()
 
-        Dim hd As ClassDrawMap
+        Dim mapLine As ClassDrawMap
         Dim nud As NumericUpDown
         Dim maxRpm As UInt16
 
@@ -60,12 +60,12 @@ Module ChartMod
             ' points.
             maxRpm = 0
 
-            hd = Form1.Ign1Rpm
-            nud = hd.Rpm.Item(Form1.NrIgnPointsMap1.Value)
+            mapLine = Form1.Ign1Rpm
+            nud = mapLine.Rpm.Item(Form1.NrIgnPointsMap1.Value)
             If nud.Value > maxRpm Then maxRpm = nud.Value
 
-            hd = Form1.Ign2Rpm
-            nud = hd.Rpm.Item(Form1.NrIgnPointsMap2.Value)
+            mapLine = Form1.Ign2Rpm
+            nud = mapLine.Rpm.Item(Form1.NrIgnPointsMap2.Value)
             If nud.Value > maxRpm Then maxRpm = nud.Value
 
 
@@ -76,19 +76,19 @@ Module ChartMod
             Dim mapRpm(Form1.NrIgnPointsMap1.Value + 1) As UInt16
 
 
-            hd = Form1.Ign1Rpm
-            For idx As Byte = 1 To CByte(Form1.NrIgnPointsMap1.Value)
-                nud = hd.Rpm.Item(idx)
-                mapRpm(idx) = CUInt(nud.Value)
+            mapLine = Form1.Ign1Rpm
+            For idx As Byte = 1 To Form1.NrIgnPointsMap1.Value
+                nud = mapLine.Rpm.Item(idx)
+                mapRpm(idx) = nud.Value
             Next
             mapRpm(0) = 0
             mapRpm(Form1.NrIgnPointsMap1.Value + 1) = maxRpm + 500
             Form1.ChartIgnMap.ChartAreas(0).AxisX.Minimum = mapRpm(0)
             Form1.ChartIgnMap.ChartAreas(0).AxisX.Maximum = maxRpm + 500
 
-            hd = Form1.Ign1Angle
-            For idx As Byte = 1 To CByte(Form1.NrIgnPointsMap1.Value)
-                nud = hd.Angle.Item(idx)
+            mapLine = Form1.Ign1Angle
+            For idx As Byte = 1 To Form1.NrIgnPointsMap1.Value
+                nud = mapLine.Angle.Item(idx)
                 mapAngle(idx) = nud.Value
             Next
             mapAngle(0) = mapAngle(1)
@@ -104,10 +104,10 @@ Module ChartMod
 
             ' The map 1 arrays are reused, and every index 0 to N+1 is rewritten below, so no map
             ' 1 values remain in map 2.
-            hd = Form1.Ign2Rpm
-            For idx As Byte = 1 To CByte(Form1.NrIgnPointsMap2.Value)
-                nud = hd.Rpm.Item(idx)
-                mapRpm(idx) = CUInt(nud.Value)
+            mapLine = Form1.Ign2Rpm
+            For idx As Byte = 1 To Form1.NrIgnPointsMap2.Value
+                nud = mapLine.Rpm.Item(idx)
+                mapRpm(idx) = nud.Value
             Next
             mapRpm(0) = 0
             mapRpm(Form1.NrIgnPointsMap2.Value + 1) = maxRpm + 500
@@ -115,9 +115,9 @@ Module ChartMod
             Form1.ChartIgnMap.ChartAreas(0).AxisX.Maximum = maxRpm + 500
 
 
-            hd = Form1.Ign2Angle
-            For idx As Byte = 1 To CByte(Form1.NrIgnPointsMap2.Value)
-                nud = hd.Angle.Item(idx)
+            mapLine = Form1.Ign2Angle
+            For idx As Byte = 1 To Form1.NrIgnPointsMap2.Value
+                nud = mapLine.Angle.Item(idx)
                 mapAngle(idx) = nud.Value
             Next
             mapAngle(0) = mapAngle(1)
