@@ -20,7 +20,6 @@ Public Class ClassDrawMap
     Public Sub DrawPointLabel(ByVal forma As GroupBox, ByVal left As Integer, ByVal top As Integer, ByVal NrOfControls As Integer)
         For i = 0 To NrOfControls - 1
             Dim label As New Label
-            Dim text As String = ""
 
             label.Font = New Font(0, 8)
             label.Font = New Font(label.Font, FontStyle.Regular)
@@ -31,8 +30,7 @@ Public Class ClassDrawMap
             label.TextAlign = ContentAlignment.MiddleCenter
 
             ' Labels show 1-based point numbers, the same numbers used to index the collections.
-            text = i + 1
-            label.Text = text
+            label.Text = i + 1
 
             forma.Controls.Add(label)
         Next

@@ -301,7 +301,6 @@ Public Class Form1
         Dim strText As String = ""
         Dim data(2048) As Byte
         Dim num As UInt32
-        Dim cnt As Byte
 
         If (ftConnectStatus = 0) Then GoTo L2
         If ControlRpmPointsMap1() = 1 Then
@@ -321,8 +320,6 @@ Public Class Form1
         EnableAllFunctions(False)
         ProgressBar.Value = 0
         ProgressBar.Visible = True
-
-        cnt = 0
 
         ' The description at 496 is written and read back first. On a mismatch no calibration byte
         ' is written.

@@ -50,8 +50,6 @@ Module device_mod
     Private Sub ShowAngleArray(ByVal array As ClassDrawMap, ByVal NrOfControls As Integer, ByVal addr As UInt16, ByVal dString As String)
         Dim updown As NumericUpDown
 
-        Dim arrayPos As Integer = 0
-
         With array
             For i As Byte = 0 To NrOfControls - 1
                 updown = .Angle(i + 1)
@@ -67,8 +65,6 @@ Module device_mod
     Private Sub ShowRpmArray(ByVal array As ClassDrawMap, ByVal NrOfControls As Integer, ByVal addr As UInt16, ByVal dString As String)
         Dim updown As NumericUpDown
 
-        Dim arrayPos As Integer = 0
-
         With array
             For i As Byte = 0 To NrOfControls - 1
                 updown = .Rpm(i + 1)
@@ -82,8 +78,6 @@ Module device_mod
     ''' the Catch. Fields set before the failure keep their new values.
     ''' </summary>
     Public Sub ShowCalibration(ByVal dataString As String)
-
-        Dim addr As Integer = 0
 
         Try
 
