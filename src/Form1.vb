@@ -50,8 +50,6 @@ Public Class Form1
 
     Private Sub SaveAsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles SaveAsToolStripMenuItem.Click
         Dim strText As String
-        Dim PRODUCT_ID As String
-        PRODUCT_ID = 435
 
         ' Both maps' RPM points must pass the check before anything is saved.
         If ControlRpmPointsMap1() = 1 Then
@@ -64,10 +62,10 @@ Public Class Form1
 
         End If
 
-        strText = "DN:PDCIS-A02T " & vbCrLf 'device name
+        strText = "DN:" & DEVICE_NAME & " " & vbCrLf 'device name
         ' The trailing space ends the code value. Open scans forward to the first space to find
         ' its length.
-        strText = strText & "DC:" & PRODUCT_ID & " " & vbCrLf 'device code
+        strText = strText & "DC:" & DEVICE_CODE & " " & vbCrLf 'device code
 
         ' Pads the description to exactly 16 characters, because Open reads a fixed 16 characters
         ' after "D1:". The box's MaxLength is also 16.
@@ -163,7 +161,7 @@ Public Class Form1
         End Try
 
         ' Only files with device code 435, as written by Save As, are loaded.
-        If Not (strSource.Substring(NumPos, NumLen) = "435") Then
+        If Not (strSource.Substring(NumPos, NumLen) = DEVICE_CODE.ToString()) Then
             MsgBox("Incompatible data!", MsgBoxStyle.OkOnly, "Error!")
             Exit Sub
         End If
@@ -323,8 +321,8 @@ Public Class Form1
 
         ' The description at 496 is written and read back first. On a mismatch no calibration byte
         ' is written.
-        WriteDescriptionToAvr(TextBoxDescription, 496)
-        If (TextBoxDescription.Text <> ReadDescriptionFromAvr(496)) Then
+        WriteDescriptionToAvr(TextBoxDescription, DESCRIPTION_ADDR)
+        If (TextBoxDescription.Text <> ReadDescriptionFromAvr(DESCRIPTION_ADDR)) Then
             comErr = 1
             GoTo L0
         End If
@@ -335,7 +333,7 @@ Public Class Form1
             ' Byte num comes from characters (num + 9) * 2 of the calibration text, so the first 9
             ' bytes (18 characters) are skipped. For example, num = 0 reads characters 18-19 and
             ' num = 121 reads characters 260-261.
-            data(num) = ConvertStrToDec(strText.Substring((num + 9) * 2, 2))
+            data(num) = ConvertStrToDec(strText.Substring((num + CALIBRATION_ADDR) * 2, 2))
         Next
 
         LabelProgram.BackColor = Color.Khaki
@@ -343,13 +341,13 @@ Public Class Form1
 
         ' The 122 bytes are written starting at address 9, which matches the 9 bytes skipped
         ' above.
-        WriteEep(data, 9, 131, ProgressBar)
+        WriteEep(data, CALIBRATION_ADDR, LAST_AVR_ADDR, ProgressBar)
         If (comErr = 1) Then GoTo L0
 
         LabelProgram.BackColor = Color.Gold
         LabelProgram.Text = "verifying"
         Application.DoEvents()
-        Dim text1 As String = ReadEep(0, 131, ProgressBar)
+        Dim text1 As String = ReadEep(0, LAST_AVR_ADDR, ProgressBar)
 
         ' Only characters 18 to 261 are compared, which are the 122 bytes just written. The first
         ' 9 bytes read back are not checked. New settings are applied only when they match.
@@ -396,9 +394,9 @@ L1:
         LabelProgram.BackColor = Color.Gainsboro
         Timer1.Enabled = False
         EnableAllFunctions(False)
-        Text1 = ReadDescriptionFromAvr(496)
+        Text1 = ReadDescriptionFromAvr(DESCRIPTION_ADDR)
 
-        If (Text1 <> ReadDescriptionFromAvr(496)) Then
+        If (Text1 <> ReadDescriptionFromAvr(DESCRIPTION_ADDR)) Then
             comErr = 1
             GoTo L0
         End If
@@ -409,13 +407,13 @@ L1:
         LabelRead.BackColor = Color.Khaki
         LabelRead.Text = "reading"
         Application.DoEvents()
-        Text2 = ReadEep(0, 131, ProgressBar)
+        Text2 = ReadEep(0, LAST_AVR_ADDR, ProgressBar)
 
         If (comErr = 1) Then GoTo L0
         LabelRead.BackColor = Color.Gold
         LabelRead.Text = "verifying"
         Application.DoEvents()
-        If (Text2 <> ReadEep(0, 131, ProgressBar)) Then comErr = 1
+        If (Text2 <> ReadEep(0, LAST_AVR_ADDR, ProgressBar)) Then comErr = 1
         If (comErr = 1) Then GoTo L0
 
         LabelRead.BackColor = Color.LightGreen
@@ -547,14 +545,14 @@ L0:
                 TextBoxAVRconnect.BackColor = Color.SkyBlue
                 ' Only this model name enables read, program, monitor and test. Any other device
                 ' that answers shows "not supported".
-                If (AvrDeviceVerTxt = "PDCIS-A02T") Then
+                If (AvrDeviceVerTxt = DEVICE_NAME) Then
                     TextBoxAVRconnect.Text = AvrDeviceVerTxt
                     ButtonRead.Enabled = True
                     ButtonProgram.Enabled = True
                     MonitorToolStripMenuItem.Enabled = True
                     IgnitionTest.Enabled = True
                 End If
-                If (AvrDeviceVerTxt <> "PDCIS-A02T") Then
+                If (AvrDeviceVerTxt <> DEVICE_NAME) Then
                     TextBoxAVRconnect.Text = "not supported"
                     ButtonRead.Enabled = False
                     ButtonProgram.Enabled = False

@@ -92,11 +92,11 @@ Module device_mod
 
             Form1.IgnMap.Text = ConvertStrToDec(dataString.Substring(28, 2))
 
-            ShowAngleArray(Form1.Ign1Angle, 12, 39, dataString)
-            ShowAngleArray(Form1.Ign2Angle, 12, 63, dataString)
+            ShowAngleArray(Form1.Ign1Angle, Form1.NrOfIgnControls, 39, dataString)
+            ShowAngleArray(Form1.Ign2Angle, Form1.NrOfIgnControls, 63, dataString)
 
-            ShowRpmArray(Form1.Ign1Rpm, 12, 99, dataString)
-            ShowRpmArray(Form1.Ign2Rpm, 12, 111, dataString)
+            ShowRpmArray(Form1.Ign1Rpm, Form1.NrOfIgnControls, 99, dataString)
+            ShowRpmArray(Form1.Ign2Rpm, Form1.NrOfIgnControls, 111, dataString)
 
             Form1.NrIgnPointsMap1.Text = ConvertStrToDec(dataString.Substring(248, 2))
             Form1.NrIgnPointsMap2.Text = ConvertStrToDec(dataString.Substring(250, 2))
