@@ -197,7 +197,7 @@ Public Class Form1
     ''' "00:" and carries the model name in field "01:", or in the newer layout with device code
     ''' 433.
     ''' </summary>
-    Private Sub ToolStripMenuItem1_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripMenuItem1.Click
+    Private Sub ImportToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ImportToolStripMenuItem.Click
 
         Dim strSource As String
         Dim NumPos As UInt32
