@@ -50,11 +50,11 @@ Partial Class Form1
         Me.LabelProgram = New System.Windows.Forms.Label()
         Me.ButtonProgram = New System.Windows.Forms.Button()
         Me.GroupBox4 = New System.Windows.Forms.GroupBox()
-        Me.TextBoxSoftwareVer = New System.Windows.Forms.Label()
+        Me.LabelSoftwareVer = New System.Windows.Forms.Label()
         Me.GroupBox3 = New System.Windows.Forms.GroupBox()
-        Me.TextBoxAVRconnect = New System.Windows.Forms.Label()
+        Me.LabelAVRconnect = New System.Windows.Forms.Label()
         Me.GroupBox2 = New System.Windows.Forms.GroupBox()
-        Me.TextBoxFTconnect = New System.Windows.Forms.Label()
+        Me.LabelFTconnect = New System.Windows.Forms.Label()
         Me.TabControl1 = New System.Windows.Forms.TabControl()
         Me.TabIgnParameters = New System.Windows.Forms.TabPage()
         Me.GroupBox6 = New System.Windows.Forms.GroupBox()
@@ -282,7 +282,7 @@ Partial Class Form1
         '
         'GroupBox4
         '
-        Me.GroupBox4.Controls.Add(Me.TextBoxSoftwareVer)
+        Me.GroupBox4.Controls.Add(Me.LabelSoftwareVer)
         Me.GroupBox4.ForeColor = System.Drawing.SystemColors.WindowText
         Me.GroupBox4.Location = New System.Drawing.Point(465, 27)
         Me.GroupBox4.Name = "GroupBox4"
@@ -291,19 +291,19 @@ Partial Class Form1
         Me.GroupBox4.TabStop = False
         Me.GroupBox4.Text = "Product Software ver."
         '
-        'TextBoxSoftwareVer
+        'LabelSoftwareVer
         '
-        Me.TextBoxSoftwareVer.BackColor = System.Drawing.Color.Gainsboro
-        Me.TextBoxSoftwareVer.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.TextBoxSoftwareVer.Location = New System.Drawing.Point(14, 20)
-        Me.TextBoxSoftwareVer.Name = "TextBoxSoftwareVer"
-        Me.TextBoxSoftwareVer.Size = New System.Drawing.Size(100, 20)
-        Me.TextBoxSoftwareVer.TabIndex = 21
-        Me.TextBoxSoftwareVer.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.LabelSoftwareVer.BackColor = System.Drawing.Color.Gainsboro
+        Me.LabelSoftwareVer.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.LabelSoftwareVer.Location = New System.Drawing.Point(14, 20)
+        Me.LabelSoftwareVer.Name = "LabelSoftwareVer"
+        Me.LabelSoftwareVer.Size = New System.Drawing.Size(100, 20)
+        Me.LabelSoftwareVer.TabIndex = 21
+        Me.LabelSoftwareVer.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'GroupBox3
         '
-        Me.GroupBox3.Controls.Add(Me.TextBoxAVRconnect)
+        Me.GroupBox3.Controls.Add(Me.LabelAVRconnect)
         Me.GroupBox3.ForeColor = System.Drawing.SystemColors.WindowText
         Me.GroupBox3.Location = New System.Drawing.Point(331, 27)
         Me.GroupBox3.Name = "GroupBox3"
@@ -312,20 +312,20 @@ Partial Class Form1
         Me.GroupBox3.TabStop = False
         Me.GroupBox3.Text = "Product Connected"
         '
-        'TextBoxAVRconnect
+        'LabelAVRconnect
         '
-        Me.TextBoxAVRconnect.BackColor = System.Drawing.Color.Salmon
-        Me.TextBoxAVRconnect.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.TextBoxAVRconnect.Location = New System.Drawing.Point(14, 20)
-        Me.TextBoxAVRconnect.Name = "TextBoxAVRconnect"
-        Me.TextBoxAVRconnect.Size = New System.Drawing.Size(100, 20)
-        Me.TextBoxAVRconnect.TabIndex = 21
-        Me.TextBoxAVRconnect.Text = "not connected"
-        Me.TextBoxAVRconnect.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.LabelAVRconnect.BackColor = System.Drawing.Color.Salmon
+        Me.LabelAVRconnect.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.LabelAVRconnect.Location = New System.Drawing.Point(14, 20)
+        Me.LabelAVRconnect.Name = "LabelAVRconnect"
+        Me.LabelAVRconnect.Size = New System.Drawing.Size(100, 20)
+        Me.LabelAVRconnect.TabIndex = 21
+        Me.LabelAVRconnect.Text = "not connected"
+        Me.LabelAVRconnect.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'GroupBox2
         '
-        Me.GroupBox2.Controls.Add(Me.TextBoxFTconnect)
+        Me.GroupBox2.Controls.Add(Me.LabelFTconnect)
         Me.GroupBox2.ForeColor = System.Drawing.SystemColors.WindowText
         Me.GroupBox2.Location = New System.Drawing.Point(197, 27)
         Me.GroupBox2.Name = "GroupBox2"
@@ -334,16 +334,16 @@ Partial Class Form1
         Me.GroupBox2.TabStop = False
         Me.GroupBox2.Text = "Programmer"
         '
-        'TextBoxFTconnect
+        'LabelFTconnect
         '
-        Me.TextBoxFTconnect.BackColor = System.Drawing.Color.Salmon
-        Me.TextBoxFTconnect.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.TextBoxFTconnect.Location = New System.Drawing.Point(14, 20)
-        Me.TextBoxFTconnect.Name = "TextBoxFTconnect"
-        Me.TextBoxFTconnect.Size = New System.Drawing.Size(100, 20)
-        Me.TextBoxFTconnect.TabIndex = 21
-        Me.TextBoxFTconnect.Text = "not connected"
-        Me.TextBoxFTconnect.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.LabelFTconnect.BackColor = System.Drawing.Color.Salmon
+        Me.LabelFTconnect.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.LabelFTconnect.Location = New System.Drawing.Point(14, 20)
+        Me.LabelFTconnect.Name = "LabelFTconnect"
+        Me.LabelFTconnect.Size = New System.Drawing.Size(100, 20)
+        Me.LabelFTconnect.TabIndex = 21
+        Me.LabelFTconnect.Text = "not connected"
+        Me.LabelFTconnect.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'TabControl1
         '
@@ -916,11 +916,11 @@ Partial Class Form1
     Friend WithEvents LabelProgram As System.Windows.Forms.Label
     Friend WithEvents ButtonProgram As System.Windows.Forms.Button
     Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
-    Friend WithEvents TextBoxSoftwareVer As System.Windows.Forms.Label
+    Friend WithEvents LabelSoftwareVer As System.Windows.Forms.Label
     Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
-    Friend WithEvents TextBoxAVRconnect As System.Windows.Forms.Label
+    Friend WithEvents LabelAVRconnect As System.Windows.Forms.Label
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
-    Friend WithEvents TextBoxFTconnect As System.Windows.Forms.Label
+    Friend WithEvents LabelFTconnect As System.Windows.Forms.Label
     Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
     Friend WithEvents TabIgnParameters As System.Windows.Forms.TabPage
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox

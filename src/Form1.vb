@@ -514,22 +514,22 @@ L0:
             If (ftConnectStatus = 0) Then
                 TabControl1.Enabled = False
                 FileToolStripMenuItem.Enabled = False
-                TextBoxFTconnect.BackColor = Color.Salmon
-                TextBoxFTconnect.Text = "not connected"
+                LabelFTconnect.BackColor = Color.Salmon
+                LabelFTconnect.Text = "not connected"
             End If
             If (ftConnectStatus = 1) Then
                 TabControl1.Enabled = True
                 FileToolStripMenuItem.Enabled = True
-                TextBoxFTconnect.BackColor = Color.LightGreen
-                TextBoxFTconnect.Text = "connected"
+                LabelFTconnect.BackColor = Color.LightGreen
+                LabelFTconnect.Text = "connected"
             End If
 
             'Device Status
             If (avrConnectStatus = 0) Then
-                TextBoxAVRconnect.BackColor = Color.Salmon
-                TextBoxAVRconnect.Text = "not connected"
-                TextBoxSoftwareVer.BackColor = Color.Gainsboro
-                TextBoxSoftwareVer.Text = ""
+                LabelAVRconnect.BackColor = Color.Salmon
+                LabelAVRconnect.Text = "not connected"
+                LabelSoftwareVer.BackColor = Color.Gainsboro
+                LabelSoftwareVer.Text = ""
                 ButtonRead.Enabled = False
                 ButtonProgram.Enabled = False
                 MonitorToolStripMenuItem.Enabled = False
@@ -542,25 +542,25 @@ L0:
                 LabelRead.BackColor = Color.Gainsboro
             End If
             If (avrConnectStatus = 1) Then
-                TextBoxAVRconnect.BackColor = Color.SkyBlue
+                LabelAVRconnect.BackColor = Color.SkyBlue
                 ' Only this model name enables read, program, monitor and test. Any other device
                 ' that answers shows "not supported".
                 If (AvrDeviceVerTxt = DEVICE_NAME) Then
-                    TextBoxAVRconnect.Text = AvrDeviceVerTxt
+                    LabelAVRconnect.Text = AvrDeviceVerTxt
                     ButtonRead.Enabled = True
                     ButtonProgram.Enabled = True
                     MonitorToolStripMenuItem.Enabled = True
                     IgnitionTest.Enabled = True
                 End If
                 If (AvrDeviceVerTxt <> DEVICE_NAME) Then
-                    TextBoxAVRconnect.Text = "not supported"
+                    LabelAVRconnect.Text = "not supported"
                     ButtonRead.Enabled = False
                     ButtonProgram.Enabled = False
                     MonitorToolStripMenuItem.Enabled = False
                     IgnitionTest.Enabled = False
                 End If
-                TextBoxSoftwareVer.BackColor = Color.SkyBlue
-                TextBoxSoftwareVer.Text = AvrSoftwareVer
+                LabelSoftwareVer.BackColor = Color.SkyBlue
+                LabelSoftwareVer.Text = AvrSoftwareVer
             End If
         Catch
 

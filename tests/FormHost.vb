@@ -55,8 +55,8 @@ Module FormHost
         Environment.SetEnvironmentVariable("UNIT_IDENT", ident)
         ftConnectStatus = 0
         avrConnectStatus = 0
-        MainForm.TextBoxAVRconnect.Text = ""
-        WaitFor(Function() MainForm.TextBoxAVRconnect.Text = product)
+        MainForm.LabelAVRconnect.Text = ""
+        WaitFor(Function() MainForm.LabelAVRconnect.Text = product)
     End Sub
 
     Private Sub Start()

@@ -95,10 +95,10 @@ Public Class UnitTests
 
                    Reconnect("silent", Nothing, "not connected")
                    Assert.Equal(1, comErr)
-                   Assert.Equal("connected", f.TextBoxFTconnect.Text)
+                   Assert.Equal("connected", f.LabelFTconnect.Text)
 
                    Reconnect("none", Nothing, "not connected")
-                   Assert.Equal("not connected", f.TextBoxFTconnect.Text)
+                   Assert.Equal("not connected", f.LabelFTconnect.Text)
                    Assert.False(f.TabControl1.Enabled)
 
                    ' Without a programmer the maps cannot be edited; the other tests need the unit back.
